@@ -35,4 +35,14 @@ namespace WMPLib
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         void onpositionchange();
     }
+
+    /// <summary>
+    /// Handler signatures for the slider's three events, called by IWMPCustomSliderCtrlEvents_SinkHelper.
+    /// </summary>
+    [ComVisible(false)]
+    public delegate void IWMPCustomSliderCtrlEvents_ondragbeginEventHandler();
+    [ComVisible(false)]
+    public delegate void IWMPCustomSliderCtrlEvents_ondragendEventHandler();
+    [ComVisible(false)]
+    public delegate void IWMPCustomSliderCtrlEvents_onpositionchangeEventHandler();
 }

@@ -16,5 +16,17 @@ namespace WMPLib
     {
         [DispId(5344)]
         public virtual extern void click();
+        public virtual extern event IWMPRegionalButtonEvents_onblurEventHandler onblur;
+        public virtual extern event IWMPRegionalButtonEvents_onclickEventHandler onclick;
+        public virtual extern event IWMPRegionalButtonEvents_ondblclickEventHandler ondblclick;
+        public virtual extern event IWMPRegionalButtonEvents_onfocusEventHandler onfocus;
+        public virtual extern event IWMPRegionalButtonEvents_onkeydownEventHandler onkeydown;
+        public virtual extern event IWMPRegionalButtonEvents_onkeypressEventHandler onkeypress;
+        public virtual extern event IWMPRegionalButtonEvents_onkeyupEventHandler onkeyup;
+        public virtual extern event IWMPRegionalButtonEvents_onmousedownEventHandler onmousedown;
+        public virtual extern event IWMPRegionalButtonEvents_onmousemoveEventHandler onmousemove;
+        public virtual extern event IWMPRegionalButtonEvents_onmouseoutEventHandler onmouseout;
+        public virtual extern event IWMPRegionalButtonEvents_onmouseoverEventHandler onmouseover;
+        public virtual extern event IWMPRegionalButtonEvents_onmouseupEventHandler onmouseup;
     }
 }
