@@ -218,7 +218,6 @@ Minutes Between download:"
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.LabelAboutText04)
-        Me.Controls.Add(Me.LabelTitleBar)
         Me.Controls.Add(Me.LabelAppTextBox)
         Me.Controls.Add(Me.LabelAboutText03)
         Me.Controls.Add(Me.LabelTitleBarText)
@@ -226,6 +225,7 @@ Minutes Between download:"
         Me.Controls.Add(Me.LabelAboutText02)
         Me.Controls.Add(Me.LabelAboutText00)
         Me.Controls.Add(Me.LabelAboutText01)
+        Me.Controls.Add(Me.LabelTitleBar)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
         Me.Name = "AppAbout"
         Me.Text = "AppAbout"

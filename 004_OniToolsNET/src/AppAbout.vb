@@ -17,7 +17,10 @@ Public Class AppAbout
 #End Region
 
 	Private Sub ButtonClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonClose.Click
-		' Disposing closes and releases the form, so this instance cannot be shown again.
+		' Disposing closes and releases the form, so this instance cannot be shown again. The
+		' result set first lets Mono re-enable the main form, as it does only for a dialog that
+		' ends with one.
+		Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
 		Me.Dispose()
 	End Sub
 

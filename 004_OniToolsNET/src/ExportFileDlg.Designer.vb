@@ -165,8 +165,8 @@
         Me.Controls.Add(Me.LabelTitleText)
         Me.Controls.Add(Me.TextBoxFileName)
         Me.Controls.Add(Me.ComboBoxDrives)
-        Me.Controls.Add(Me.LabelTitleBar)
         Me.Controls.Add(Me.ButtonClose)
+        Me.Controls.Add(Me.LabelTitleBar)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
         Me.Name = "ExportFileDlg"
         Me.Text = "ExportFileDlg"

@@ -69,23 +69,23 @@ Public Class ExportFileDlg
 
     Private Sub ButtonExport_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonExport.MouseEnter
         ' The hover image is read from disk on every mouse enter.
-        ButtonExport.Image = Image.FromFile((Application.StartupPath & "\resx\resx01.rsrc"))
+        ButtonExport.Image = Image.FromFile((Application.StartupPath & "/resx/resx01.rsrc"))
         ButtonExport.ForeColor = System.Drawing.Color.LightGray
     End Sub
 
     Private Sub ButtonExport_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonExport.MouseLeave
-        ButtonExport.Image = Image.FromFile((Application.StartupPath & "\resx\resx00.rsrc"))
+        ButtonExport.Image = Image.FromFile((Application.StartupPath & "/resx/resx00.rsrc"))
         ButtonExport.ForeColor = System.Drawing.Color.DarkOrange
 
     End Sub
 
     Private Sub ButtonCancel_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCancel.MouseEnter
-        ButtonCancel.Image = Image.FromFile((Application.StartupPath & "\resx\resx01.rsrc"))
+        ButtonCancel.Image = Image.FromFile((Application.StartupPath & "/resx/resx01.rsrc"))
         ButtonCancel.ForeColor = System.Drawing.Color.LightGray
     End Sub
 
     Private Sub ButtonCancel_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCancel.MouseLeave
-        ButtonCancel.Image = Image.FromFile((Application.StartupPath & "\resx\resx00.rsrc"))
+        ButtonCancel.Image = Image.FromFile((Application.StartupPath & "/resx/resx00.rsrc"))
         ButtonCancel.ForeColor = System.Drawing.Color.DarkOrange
     End Sub
 

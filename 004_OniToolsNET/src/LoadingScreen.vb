@@ -123,6 +123,9 @@ Public Class LoadingScreen
 
         PicBoxTimer.Dispose()
 
+        ' The dialog ends with the result .NET gives a hidden dialog; Mono re-enables the main
+        ' form only for a dialog that ends with a result.
+        Me.DialogResult = DialogResult.Cancel
         Me.Hide()
     End Sub
 
@@ -210,51 +213,51 @@ Public Class LoadingScreen
             Case "l0_Final.dat"
                 ' Image.FromFile throws if the artwork file is missing and keeps that file open
                 ' while the image is in use.
-                PictureBoxLoadScreen.Image = Image.FromFile(Application.StartupPath() & "\resx\resx02.rsrc")
+                PictureBoxLoadScreen.Image = Image.FromFile(Application.StartupPath() & "/resx/resx02.rsrc")
                 LevelName = ("Chapter 00: TCTF Training")
             Case "l1_Final.dat"
-                PictureBoxLoadScreen.Image = Image.FromFile(Application.StartupPath() & "\resx\resx03.rsrc")
+                PictureBoxLoadScreen.Image = Image.FromFile(Application.StartupPath() & "/resx/resx03.rsrc")
                 LevelName = ("Chapter 01: Trial Run")
             Case "l2_Final.dat"
-                PictureBoxLoadScreen.Image = Image.FromFile(Application.StartupPath() & "\resx\resx04.rsrc")
+                PictureBoxLoadScreen.Image = Image.FromFile(Application.StartupPath() & "/resx/resx04.rsrc")
                 LevelName = ("Chapter 02: Engines Of Evil")
             Case "l3_Final.dat"
-                PictureBoxLoadScreen.Image = Image.FromFile(Application.StartupPath() & "\resx\resx05.rsrc")
+                PictureBoxLoadScreen.Image = Image.FromFile(Application.StartupPath() & "/resx/resx05.rsrc")
                 LevelName = ("Chapter 03: Puzzle Pieces")
             Case "l4_Final.dat"
-                PictureBoxLoadScreen.Image = Image.FromFile(Application.StartupPath() & "\resx\resx06.rsrc")
+                PictureBoxLoadScreen.Image = Image.FromFile(Application.StartupPath() & "/resx/resx06.rsrc")
                 LevelName = ("Chapter 04: Tiger By The Tail")
             ' Chapter numbers are not the file numbers: l6 is chapter 05, and later files skip
             ' numbers as well.
             Case "l6_Final.dat"
-                PictureBoxLoadScreen.Image = Image.FromFile(Application.StartupPath() & "\resx\resx07.rsrc")
+                PictureBoxLoadScreen.Image = Image.FromFile(Application.StartupPath() & "/resx/resx07.rsrc")
                 LevelName = ("Chapter 05: Hot Pursuit")
             Case "l8_Final.dat" 'resx08.rsrc
-                PictureBoxLoadScreen.Image = Image.FromFile(Application.StartupPath() & "\resx\resx08.rsrc")
+                PictureBoxLoadScreen.Image = Image.FromFile(Application.StartupPath() & "/resx/resx08.rsrc")
                 LevelName = ("Chapter 06: Counterattack")
             Case "l9_Final.dat" 'resx09.rsrc
-                PictureBoxLoadScreen.Image = Image.FromFile(Application.StartupPath() & "\resx\resx09.rsrc")
+                PictureBoxLoadScreen.Image = Image.FromFile(Application.StartupPath() & "/resx/resx09.rsrc")
                 LevelName = ("Chapter 07: A Friend In Need")
             Case "10_Final.dat" 'resx10.rsrc
-                PictureBoxLoadScreen.Image = Image.FromFile(Application.StartupPath() & "\resx\resx10.rsrc")
+                PictureBoxLoadScreen.Image = Image.FromFile(Application.StartupPath() & "/resx/resx10.rsrc")
                 LevelName = ("Chapter 08: An Innocent Life")
             Case "11_Final.dat" 'resx11.rsrc
-                PictureBoxLoadScreen.Image = Image.FromFile(Application.StartupPath() & "\resx\resx11.rsrc")
+                PictureBoxLoadScreen.Image = Image.FromFile(Application.StartupPath() & "/resx/resx11.rsrc")
                 LevelName = ("Chapter 09: Truth And Consequences")
             Case "12_Final.dat" 'resx12.rsrc
-                PictureBoxLoadScreen.Image = Image.FromFile(Application.StartupPath() & "\resx\resx12.rsrc")
+                PictureBoxLoadScreen.Image = Image.FromFile(Application.StartupPath() & "/resx/resx12.rsrc")
                 LevelName = ("Chapter 10: Cat And Mouse")
             Case "13_Final.dat" 'resx13.rsrc
-                PictureBoxLoadScreen.Image = Image.FromFile(Application.StartupPath() & "\resx\resx13.rsrc")
+                PictureBoxLoadScreen.Image = Image.FromFile(Application.StartupPath() & "/resx/resx13.rsrc")
                 LevelName = ("Chapter 11: Dream Diver")
             Case "14_Final.dat" 'resx14.rsrc
-                PictureBoxLoadScreen.Image = Image.FromFile(Application.StartupPath() & "\resx\resx14.rsrc")
+                PictureBoxLoadScreen.Image = Image.FromFile(Application.StartupPath() & "/resx/resx14.rsrc")
                 LevelName = ("Chapter 12: Sins Of The Father")
             Case "18_Final.dat"
-                PictureBoxLoadScreen.Image = Image.FromFile(Application.StartupPath() & "\resx\resx15.rsrc")
+                PictureBoxLoadScreen.Image = Image.FromFile(Application.StartupPath() & "/resx/resx15.rsrc")
                 LevelName = ("Chapter 13: Phoenix Rising")
             Case "19_Final.dat"
-                PictureBoxLoadScreen.Image = Image.FromFile(Application.StartupPath() & "\resx\resx16.rsrc")
+                PictureBoxLoadScreen.Image = Image.FromFile(Application.StartupPath() & "/resx/resx16.rsrc")
                 LevelName = ("Chapter 14: Dawn Of The Chrysalis")
         End Select
 

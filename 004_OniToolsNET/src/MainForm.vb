@@ -6,7 +6,8 @@ Public Class MainForm
 
 #Region " Sound API "
     ''' <summary>
-    ''' Passing Nothing as the name stops whatever sound is playing.
+    ''' Passing Nothing or "" as the name stops whatever sound is playing. The calls pass "",
+    ''' because Mono's marshalling of this ByVal String throws on Nothing after the call.
     ''' </summary>
     Public Declare Function sndPlaySound Lib "WINMM.DLL" Alias "sndPlaySoundA" (ByVal lpszSoundName As String, ByVal uFlags As Long) As Long
     Const SND_ASYNC As Integer = &H1
@@ -154,7 +155,7 @@ Public Class MainForm
         Dim ix, jx As Integer
 
         'STOP PLAYING ANY WAVE
-        Call sndPlaySound(Nothing, SND_ASYNC Or SND_LOOP Or SND_NODEFAULT)
+        Call sndPlaySound("", SND_ASYNC Or SND_LOOP Or SND_NODEFAULT)
 
         If ListBoxResources.Text = "" Then
             Call MyErrorProvider.SetError(ButtonPreview, "Select a .rsrc then " + _
@@ -252,18 +253,18 @@ Public Class MainForm
                     If rTXMP(ix).rsrcWidthX = 256 And rTXMP(ix).rsrcHeight = 256 Then
                         PictureBoxOutPut.SizeMode = PictureBoxSizeMode.StretchImage
                         PictureBoxOutPut.Image = _
-                        Image.FromFile(Application.StartupPath & "\TEMP_FILE.TMP")
+                        Image.FromFile(Application.StartupPath & "/TEMP_FILE.TMP")
                         Exit Sub
                     ElseIf _
                     rTXMP(ix).rsrcWidthX = 128 And rTXMP(ix).rsrcHeight = 128 Then
                         PictureBoxOutPut.SizeMode = PictureBoxSizeMode.StretchImage
                         PictureBoxOutPut.Image = _
-                        Image.FromFile(Application.StartupPath & "\TEMP_FILE.TMP")
+                        Image.FromFile(Application.StartupPath & "/TEMP_FILE.TMP")
                         Exit Sub
                     Else
                         PictureBoxOutPut.SizeMode = PictureBoxSizeMode.CenterImage
                         PictureBoxOutPut.Image = _
-                        Image.FromFile(Application.StartupPath & "\TEMP_FILE.TMP")
+                        Image.FromFile(Application.StartupPath & "/TEMP_FILE.TMP")
                         Exit Sub
                     End If
                 End If
@@ -323,7 +324,7 @@ Public Class MainForm
                     ' image reads complete data.
                     bw.Close()
                     PictureBoxOutPut.Image = _
-                    Image.FromFile(Application.StartupPath & "\TEMP_FILE.TMP")
+                    Image.FromFile(Application.StartupPath & "/TEMP_FILE.TMP")
                     Exit For
                 End If
             Next ix
@@ -386,7 +387,7 @@ Public Class MainForm
                     ' A fixed image stands in the picture box for sounds, so Export finds an image
                     ' and the SndPlayed check decides instead.
                     PictureBoxOutPut.Image = _
-                    Image.FromFile(Application.StartupPath & "\resx\resx17.rsrc")
+                    Image.FromFile(Application.StartupPath & "/resx/resx17.rsrc")
 
                     'PLAY WAVE
                     Dim strLop As String = _
@@ -470,7 +471,7 @@ Public Class MainForm
         ListBoxResources.Items.Clear()
         Dim ix, tx, sx As Short
         Dim ResourceName As String
-        Call sndPlaySound(Nothing, SND_ASYNC Or SND_LOOP Or SND_NODEFAULT)
+        Call sndPlaySound("", SND_ASYNC Or SND_LOOP Or SND_NODEFAULT)
         CheckBoxLoop.Visible = False
         CheckBoxLoop.CheckState = CheckState.Unchecked
 
@@ -600,7 +601,7 @@ Public Class MainForm
         (ByVal sender As System.Object, ByVal e As System.EventArgs) _
         Handles ButtonOpen.MouseEnter
         ButtonOpen.Image = _
-        Image.FromFile(Application.StartupPath & "\resx\resx01.rsrc")
+        Image.FromFile(Application.StartupPath & "/resx/resx01.rsrc")
         ButtonOpen.ForeColor = Color.LightGray
     End Sub
 
@@ -608,7 +609,7 @@ Public Class MainForm
         (ByVal sender As System.Object, ByVal e As System.EventArgs) _
         Handles ButtonOpen.MouseLeave
         ButtonOpen.Image = _
-        Image.FromFile(Application.StartupPath & "\resx\resx00.rsrc")
+        Image.FromFile(Application.StartupPath & "/resx/resx00.rsrc")
         ButtonOpen.ForeColor = Color.DarkOrange
     End Sub
 
@@ -617,7 +618,7 @@ Public Class MainForm
         (ByVal sender As System.Object, ByVal e As System.EventArgs) _
         Handles ButtonPreview.MouseEnter
         ButtonPreview.Image = _
-        Image.FromFile(Application.StartupPath & "\resx\resx01.rsrc")
+        Image.FromFile(Application.StartupPath & "/resx/resx01.rsrc")
         ButtonPreview.ForeColor = Color.LightGray
     End Sub
 
@@ -625,7 +626,7 @@ Public Class MainForm
         (ByVal sender As System.Object, ByVal e As System.EventArgs) _
         Handles ButtonPreview.MouseLeave
         ButtonPreview.Image = _
-        Image.FromFile(Application.StartupPath & "\resx\resx00.rsrc")
+        Image.FromFile(Application.StartupPath & "/resx/resx00.rsrc")
         ButtonPreview.ForeColor = Color.DarkOrange
     End Sub
 
@@ -634,7 +635,7 @@ Public Class MainForm
         (ByVal sender As System.Object, ByVal e As System.EventArgs) _
         Handles ButtonExport.MouseEnter
         ButtonExport.Image = _
-        Image.FromFile(Application.StartupPath & "\resx\resx01.rsrc")
+        Image.FromFile(Application.StartupPath & "/resx/resx01.rsrc")
         ButtonExport.ForeColor = Color.LightGray
     End Sub
 
@@ -642,7 +643,7 @@ Public Class MainForm
         (ByVal sender As System.Object, ByVal e As System.EventArgs) _
         Handles ButtonExport.MouseLeave
         ButtonExport.Image = _
-        Image.FromFile(Application.StartupPath & "\resx\resx00.rsrc")
+        Image.FromFile(Application.StartupPath & "/resx/resx00.rsrc")
         ButtonExport.ForeColor = Color.DarkOrange
     End Sub
 
@@ -651,7 +652,7 @@ Public Class MainForm
     (ByVal sender As System.Object, ByVal e As System.EventArgs) _
     Handles ButtonImport.MouseEnter
         ButtonImport.Image = _
-        Image.FromFile(Application.StartupPath & "\resx\resx01.rsrc")
+        Image.FromFile(Application.StartupPath & "/resx/resx01.rsrc")
         ButtonImport.ForeColor = Color.LightGray
     End Sub
 
@@ -659,7 +660,7 @@ Public Class MainForm
     (ByVal sender As System.Object, ByVal e As System.EventArgs) _
     Handles ButtonImport.MouseLeave
         ButtonImport.Image = _
-        Image.FromFile(Application.StartupPath & "\resx\resx00.rsrc")
+        Image.FromFile(Application.StartupPath & "/resx/resx00.rsrc")
         ButtonImport.ForeColor = Color.DarkOrange
     End Sub
 
@@ -668,7 +669,7 @@ Public Class MainForm
     (ByVal sender As System.Object, ByVal e As System.EventArgs) _
     Handles ButtonAbout.MouseEnter
         ButtonAbout.Image = _
-        Image.FromFile(Application.StartupPath & "\resx\resx01.rsrc")
+        Image.FromFile(Application.StartupPath & "/resx/resx01.rsrc")
         ButtonAbout.ForeColor = Color.LightGray
     End Sub
 
@@ -676,7 +677,7 @@ Public Class MainForm
     (ByVal sender As System.Object, ByVal e As System.EventArgs) _
     Handles ButtonAbout.MouseLeave
         ButtonAbout.Image = _
-        Image.FromFile(Application.StartupPath & "\resx\resx00.rsrc")
+        Image.FromFile(Application.StartupPath & "/resx/resx00.rsrc")
         ButtonAbout.ForeColor = Color.DarkOrange
     End Sub
 
