@@ -18,7 +18,11 @@ Friend Module Host
         ' Under the test host Application.StartupPath is the host's folder; Mono takes it from
         ' the first command-line argument, so that is pointed at the program in this folder.
         mono_runtime_set_main_args(1, New String() {Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "OniToolsNET.exe")})
+        ' An exception in a form's event would otherwise end the message loops of all later tests.
+        AddHandler Application.ThreadException, Sub(sender, e) UIError = e.Exception
     End Sub
+
+    Private UIError As Exception
 
     Public ReadOnly Property StartupPath As String
         Get
@@ -117,6 +121,9 @@ Friend Module Host
 
         Public Sub Dispose() Implements IDisposable.Dispose
             Ticker.Dispose()
+            Dim failure As Exception = UIError
+            UIError = Nothing
+            If failure IsNot Nothing Then Throw failure
         End Sub
     End Class
 

@@ -4,7 +4,7 @@ Public Class ListTests
     Public Sub TexturesAreListedWithinTheSizeBoundsAndByTheirPrefix()
         Using form As MainForm = StartOn(Levels.Standard)
             SelectResource(form, "TXMP", Nothing)
-            ' 16x16 and 300 wide are out of bounds, ENV lacks the prefix, ABCD is no texture.
+            ' 16 or 257 wide or tall is out of bounds, ENV lacks the prefix, ABCD is no texture.
             Assert.Equal({"wall_4444", "sky_555", "glow_argb", "metal_dxt1", "ANIM ID: 0000105",
                           "back_part0", "back_part1", "back_part2", "back_part3", "back_part4", "back_part5"}, ListedNames(form))
             Assert.False(Ctl(Of CheckBox)(form, "CheckBoxLoop").Visible)
@@ -27,7 +27,7 @@ Public Class ListTests
     Public Sub TheIndexKeepsEachTypesFieldsFromTheirOffsets()
         Using form As MainForm = StartOn(Levels.Standard)
             Dim textures As Array = CType(Member(form, "rTXMP"), Array)
-            Assert.Equal(14S, Member(form, "iTXMP"))
+            Assert.Equal(16S, Member(form, "iTXMP"))
             Dim metal As Object = textures.GetValue(3)
             Assert.Equal("TXMPmetal_dxt1", Member(metal, "rsrcNameSz"))
             Assert.Equal(New Object() {104, 64, 64, 9}, {Member(metal, "rsrcIDNumb"), Member(metal, "rsrcWidthX"), Member(metal, "rsrcHeight"), Member(metal, "rsrcFormat")})
