@@ -187,7 +187,7 @@ Partial Class MainForm
         'ButtonOpen
         '
         Me.ButtonOpen.ForeColor = System.Drawing.Color.DarkOrange
-        Me.ButtonOpen.Location = New System.Drawing.Point(456, 48)
+        Me.ButtonOpen.Location = New System.Drawing.Point(432, 48)
         Me.ButtonOpen.Name = "ButtonOpen"
         Me.ButtonOpen.Size = New System.Drawing.Size(96, 30)
         Me.ButtonOpen.TabIndex = 14
@@ -197,7 +197,7 @@ Partial Class MainForm
         'ButtonPreview
         '
         Me.ButtonPreview.ForeColor = System.Drawing.Color.DarkOrange
-        Me.ButtonPreview.Location = New System.Drawing.Point(456, 86)
+        Me.ButtonPreview.Location = New System.Drawing.Point(432, 86)
         Me.ButtonPreview.Name = "ButtonPreview"
         Me.ButtonPreview.Size = New System.Drawing.Size(96, 30)
         Me.ButtonPreview.TabIndex = 15
@@ -207,7 +207,7 @@ Partial Class MainForm
         'ButtonExport
         '
         Me.ButtonExport.ForeColor = System.Drawing.Color.DarkOrange
-        Me.ButtonExport.Location = New System.Drawing.Point(456, 124)
+        Me.ButtonExport.Location = New System.Drawing.Point(432, 124)
         Me.ButtonExport.Name = "ButtonExport"
         Me.ButtonExport.Size = New System.Drawing.Size(96, 30)
         Me.ButtonExport.TabIndex = 16
@@ -217,7 +217,7 @@ Partial Class MainForm
         'ButtonImport
         '
         Me.ButtonImport.ForeColor = System.Drawing.Color.DarkOrange
-        Me.ButtonImport.Location = New System.Drawing.Point(456, 162)
+        Me.ButtonImport.Location = New System.Drawing.Point(432, 162)
         Me.ButtonImport.Name = "ButtonImport"
         Me.ButtonImport.Size = New System.Drawing.Size(96, 30)
         Me.ButtonImport.TabIndex = 17
@@ -227,7 +227,7 @@ Partial Class MainForm
         'ButtonAbout
         '
         Me.ButtonAbout.ForeColor = System.Drawing.Color.DarkOrange
-        Me.ButtonAbout.Location = New System.Drawing.Point(456, 200)
+        Me.ButtonAbout.Location = New System.Drawing.Point(432, 200)
         Me.ButtonAbout.Name = "ButtonAbout"
         Me.ButtonAbout.Size = New System.Drawing.Size(96, 30)
         Me.ButtonAbout.TabIndex = 18
