@@ -143,6 +143,12 @@ Friend Module Host
         If name IsNot Nothing Then Ctl(Of ListBox)(form, "ListBoxResources").SelectedItem = name
     End Sub
 
+    ''' <summary>Chooses a resource and presses Preview, as a user does.</summary>
+    Public Sub Preview(ByVal form As MainForm, ByVal filter As String, ByVal name As String)
+        SelectResource(form, filter, name)
+        Raise(Ctl(Of Label)(form, "ButtonPreview"), "OnClick")
+    End Sub
+
     Public Function ListedNames(ByVal form As MainForm) As String()
         Dim list As ListBox = Ctl(Of ListBox)(form, "ListBoxResources")
         Dim names(list.Items.Count - 1) As String

@@ -1,15 +1,10 @@
 ''' <summary>Previews: each texture decoder, the bitmap header, the background and the sound.</summary>
 Public Class PreviewTests
-    Private Shared Function Preview(ByVal form As MainForm, ByVal filter As String, ByVal name As String) As Byte()
-        SelectResource(form, filter, name)
-        Raise(Ctl(Of Label)(form, "ButtonPreview"), "OnClick")
-        Return TempImage()
-    End Function
-
     <Fact>
     Public Sub A4444TextureGetsTheBitmapHeaderAndItsRowsBottomUp()
         Using form As MainForm = StartOn(Levels.Standard)
-            Dim bmp As Byte() = Preview(form, "TXMP", "wall_4444")
+            Preview(form, "TXMP", "wall_4444")
+            Dim bmp As Byte() = TempImage()
             Assert.Equal(54 + 32 * 32 * 4, bmp.Length)
             Assert.Equal(New Byte() {66, 77, 54, 16, 0, 0, 0, 0, 0, 0, 54, 0, 0, 0, 40, 0, 0, 0, 32, 0, 0, 0, 32, 0, 0, 0, 1, 0, 32, 0},
                          bmp.Take(30).ToArray())
@@ -25,7 +20,8 @@ Public Class PreviewTests
     <Fact>
     Public Sub A555TextureTakesItsAlphaFromTheTopBit()
         Using form As MainForm = StartOn(Levels.Standard)
-            Dim bmp As Byte() = Preview(form, "TXMP", "sky_555")
+            Preview(form, "TXMP", "sky_555")
+            Dim bmp As Byte() = TempImage()
             Assert.Equal(New Byte() {0, 255, 0, 0}, PixelAt(bmp, 0))
             Assert.Equal(New Byte() {0, 0, 255, 255}, PixelAt(bmp, 64 * 64 - 1))
         End Using
@@ -34,7 +30,8 @@ Public Class PreviewTests
     <Fact>
     Public Sub A32BitTextureKeepsItsBytesAndRowOrder()
         Using form As MainForm = StartOn(Levels.Standard)
-            Dim bmp As Byte() = Preview(form, "TXMP", "glow_argb")
+            Preview(form, "TXMP", "glow_argb")
+            Dim bmp As Byte() = TempImage()
             Assert.Equal(New Byte() {10, 20, 30, 40}, PixelAt(bmp, 0))
             Assert.Equal(New Byte() {10, 20, 30, 40}, PixelAt(bmp, 31))
             Assert.Equal(New Byte() {0, 255, 0, 255}, PixelAt(bmp, 32))
@@ -44,7 +41,8 @@ Public Class PreviewTests
     <Fact>
     Public Sub ABlockCompressedTextureMixesItsTwoColoursByThirds()
         Using form As MainForm = StartOn(Levels.Standard)
-            Dim bmp As Byte() = Preview(form, "TXMP", "metal_dxt1")
+            Preview(form, "TXMP", "metal_dxt1")
+            Dim bmp As Byte() = TempImage()
             ' Bottom-up: the tile's last row (index 3), then index 2, 1 (blue) and 0 (red).
             Assert.Equal(New Byte() {170, 0, 85, 255}, PixelAt(bmp, 0))
             Assert.Equal(New Byte() {85, 0, 170, 255}, PixelAt(bmp, 64))
@@ -57,7 +55,8 @@ Public Class PreviewTests
     <Fact>
     Public Sub TheBackgroundPutsItsSixPartsInTwoRowsOf640By512()
         Using form As MainForm = StartOn(Levels.Standard)
-            Dim bmp As Byte() = Preview(form, "TXMB", "back")
+            Preview(form, "TXMB", "back")
+            Dim bmp As Byte() = TempImage()
             Assert.Equal(New Byte() {128, 2, 0, 0, 0, 2, 0, 0}, bmp.Skip(18).Take(8).ToArray())
             Assert.Equal(PictureBoxSizeMode.StretchImage, Ctl(Of PictureBox)(form, "PictureBoxOutPut").SizeMode)
             Dim colour = Function(x As Integer, y As Integer) PixelAt(bmp, (511 - y) * 640 + x)
@@ -74,8 +73,7 @@ Public Class PreviewTests
     <Fact>
     Public Sub ASoundBecomesAWaveFileAndShowsTheLoopBox()
         Using form As MainForm = StartOn(Levels.Standard)
-            SelectResource(form, "SNDD", "beep_low.aif")
-            Raise(Ctl(Of Label)(form, "ButtonPreview"), "OnClick")
+            Preview(form, "SNDD", "beep_low.aif")
             Dim wav As Byte() = File.ReadAllBytes(Path.Combine(StartupPath, "TEMP_FILE.WAV"))
             Dim head As New BinaryReader(New MemoryStream(wav))
             Assert.Equal("RIFF", New String(head.ReadChars(4)))

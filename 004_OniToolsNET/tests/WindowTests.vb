@@ -3,8 +3,7 @@ Public Class WindowTests
     <Fact>
     Public Sub TickingLoopReplaysTheSoundLoopingAndUntickingOnce()
         Using form As MainForm = StartOn(Levels.Standard)
-            SelectResource(form, "SNDD", "beep_low.aif")
-            Raise(Ctl(Of Label)(form, "ButtonPreview"), "OnClick")
+            Preview(form, "SNDD", "beep_low.aif")
             Dim box As CheckBox = Ctl(Of CheckBox)(form, "CheckBoxLoop")
             box.Checked = True
             Assert.Equal(8, CInt(Member(form, "SND_LOOP")))
@@ -61,8 +60,7 @@ Public Class WindowTests
                 Using answers As New DialogAnswers(Levels.Standard)
                     AddHandler form.Shown,
                         Sub()
-                            SelectResource(form, "TXMP", "wall_4444")
-                            Raise(Ctl(Of Label)(form, "ButtonPreview"), "OnClick")
+                            Preview(form, "TXMP", "wall_4444")
                             previewed = File.Exists(temp)
                             Raise(Ctl(Of Label)(form, "ButtonClose"), "OnClick")
                         End Sub
