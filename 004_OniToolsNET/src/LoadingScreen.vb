@@ -14,9 +14,9 @@ Public Class LoadingScreen
     ''' Each array holds one more slot than its count: records fill indexes 0 to count-1 and the
     ''' last slot stays empty, so loop to the count rather than to UBound.
     ''' </summary>
-    Public rTXMP() As TXMP
-    Public rTXMB() As TXMB
-    Public rSNDD() As SNDD
+    Public rTXMP(0) As TXMP
+    Public rTXMB(0) As TXMB
+    Public rSNDD(0) As SNDD
     ''' <summary>
     ''' Counts of filled records per type; as Int16 they overflow past 32767 entries of one type.
     ''' </summary>
@@ -120,6 +120,7 @@ Public Class LoadingScreen
         PicBoxTimer.Stop()
 
         ReadResourceIndex(DataFilePath)
+        BinaryReader.Close()
 
         PicBoxTimer.Dispose()
 
@@ -154,7 +155,7 @@ Public Class LoadingScreen
 
         ProgressBarMain.Maximum = FileHeader.FileRsrcsX
         ProgressBarMain.Step = 1
-        ' A count of zero runs no iterations and leaves the arrays unallocated.
+        ' A count of zero runs no iterations.
         For index As Int16 = 0 To (FileHeader.FileRsrcsX - 1)
             StoreResourceInfoFor(ReadRsrcCode())
             ProgressBarMain.PerformStep()

@@ -9,7 +9,7 @@ Public Class MainForm
     ''' Passing Nothing or "" as the name stops whatever sound is playing. The calls pass "",
     ''' because Mono's marshalling of this ByVal String throws on Nothing after the call.
     ''' </summary>
-    Public Declare Function sndPlaySound Lib "WINMM.DLL" Alias "sndPlaySoundA" (ByVal lpszSoundName As String, ByVal uFlags As Long) As Long
+    Public Declare Function sndPlaySound Lib "WINMM.DLL" Alias "sndPlaySoundA" (ByVal lpszSoundName As String, ByVal uFlags As Integer) As Integer
     Const SND_ASYNC As Integer = &H1
     ''' <summary>
     ''' This is a variable rather than a constant because the loop check box switches it. Every play
@@ -129,11 +129,14 @@ Public Class MainForm
         SndPlayed = False
         OpenRsrcFileDlgBox.ShowDialog()
         If OpenRsrcFileDlgBox.DialogResult = DialogResult.OK Then
+            Dim LoadedFilePath As String = DataFilePath
             DataFilePath = OpenRsrcFileDlgBox.DataFilePath
             OpenRsrcFileDlgBox.Dispose()
             ' The form is hidden while the modal loading screen reads the file.
             Me.Hide()
             LunchLoadingScreen()
+            ' A file that is not recognized leaves the level already loaded, if any, in use.
+            If DataFilePath = "Repeat" And LoadedFilePath <> "" Then DataFilePath = LoadedFilePath
             Me.Show()
         End If
         ' This runs even when the dialog is cancelled.
@@ -232,6 +235,8 @@ Public Class MainForm
                     If ReadTXMPrsrc(rTXMP(ix).rsrcWidthX, rTXMP(ix).rsrcHeight, _
                     rTXMP(ix).rsrcFormat, rTXMP(ix).rsrcDatPos) = False Then
                         bw.Close()
+                        ' The old preview was disposed above, so it must not be painted again.
+                        PictureBoxOutPut.Image = Nothing
                         ProgressBarPicBox.SendToBack()
                         Exit Sub
                     End If
@@ -284,7 +289,7 @@ Public Class MainForm
                     BMPHead.BMPFileSize = 1310774
                     BMPHead.BMPInfoWdth = 640
                     BMPHead.BMPInfoHght = 512
-                    BMPHead.BMPInfoImgS = 133120
+                    BMPHead.BMPInfoImgS = 1310720
 
                     ProgressBarPicBox.Step = 1
                     ' There is one step per row of the two 256-row halves.
@@ -471,9 +476,9 @@ Public Class MainForm
         ListBoxResources.Items.Clear()
         Dim ix, tx, sx As Short
         Dim ResourceName As String
-        Call sndPlaySound("", SND_ASYNC Or SND_LOOP Or SND_NODEFAULT)
         CheckBoxLoop.Visible = False
         CheckBoxLoop.CheckState = CheckState.Unchecked
+        Call sndPlaySound("", SND_ASYNC Or SND_LOOP Or SND_NODEFAULT)
 
         'CHECK RESOURCE TYPE AND READ HEADER
         If ComboBoxFilter.Text = "TXMP" Then
@@ -806,6 +811,7 @@ Public Class MainForm
         Else
             MessageBox.Show("Could not identify the selected data file.", _
             "Invalid File Opened", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            If Not BinaryStream Is Nothing Then BinaryStream.Close()
 
             ' MainForm_Load treats "Repeat" as a request to show the open dialog again.
             DataFilePath = "Repeat"
@@ -832,7 +838,7 @@ Public Class MainForm
         New BinaryReader(rsrcBinaryStream)
         ProgressBarPicBox.PerformStep()
 
-        ' Other format codes skip decoding and still return True.
+        ' Other format codes are not decoded and return False.
         If ImgFormat = 00 Then
             'WIDTHXHEIGHT (4444)
             If FormatA(ImgWidth, ImgHeight, ImgDataPos) = False Then
@@ -853,7 +859,11 @@ Public Class MainForm
             If FormatD(ImgWidth, ImgHeight, ImgDataPos) = False Then
                 Return False
             End If
+        Else
+            rsrcBinaryReader.Close()
+            Return False
         End If
+        rsrcBinaryReader.Close()
         Return True
     End Function
 
@@ -954,6 +964,7 @@ Public Class MainForm
         For ix = 1 To 32768
             Color6(ix) = rsrcBinaryReader.ReadInt16
         Next ix
+        rsrcBinaryReader.Close()
 
         iy = 640
         jx = 256
@@ -1071,6 +1082,7 @@ Public Class MainForm
             WAVHead.WAVDatBits(ix) = rsrcBinaryReader.ReadByte
             ProgressBarPicBox.PerformStep()
         Next ix
+        rsrcBinaryReader.Close()
     End Sub
 #End Region
 

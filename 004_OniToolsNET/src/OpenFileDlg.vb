@@ -27,10 +27,9 @@ Public Class OpenFileDlg
             If Not (Dir(DataFilePath, Microsoft.VisualBasic.FileAttribute.Normal) = "") Then
                 ' If program remembered the directory set the drives,files and directories
                 ComboBoxDrives.Drive = Microsoft.VisualBasic.Left(DataFilePath, 3)
-                ' Takes all but the last 17 characters of the saved path as its folder, which
-                ' holds only when the saved file name plus separator is exactly 17 characters.
-                DirListBoxMain.Path = Microsoft.VisualBasic.Left(DataFilePath, (DataFilePath.Length - 17))
-                FileListBoxMain.Path = Microsoft.VisualBasic.Left(DataFilePath, (DataFilePath.Length - 17))
+                ' Takes the saved path up to its last separator as its folder.
+                DirListBoxMain.Path = Microsoft.VisualBasic.Left(DataFilePath, InStrRev(DataFilePath, "\") - 1)
+                FileListBoxMain.Path = Microsoft.VisualBasic.Left(DataFilePath, InStrRev(DataFilePath, "\") - 1)
             Else
                 ' If the program remembered the directory but the file was no longer there.
                 ComboBoxDrives.Drive = Microsoft.VisualBasic.Left(DataFilePath, 3)

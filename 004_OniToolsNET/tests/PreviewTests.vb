@@ -53,6 +53,19 @@ Public Class PreviewTests
     End Sub
 
     <Fact>
+    Public Sub ATextureOfAnUnknownFormatLeavesThePreviewEmpty()
+        ' A level with no backgrounds or sounds loads as well.
+        Dim level As New LevelWriter
+        level.Texture(1, 32, 32, 1, LevelWriter.Pixels16(32, 32, 0, 0), "TXMPplain")
+        level.Texture(2, 32, 32, 7, New Byte(32 * 32 * 4 - 1) {}, "TXMPodd")
+        Using form As MainForm = StartOn(level.Save(LevelWriter.NewFolder()))
+            Preview(form, "TXMP", "plain")
+            Preview(form, "TXMP", "odd")
+            Assert.Null(Ctl(Of PictureBox)(form, "PictureBoxOutPut").Image)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub TheBackgroundPutsItsSixPartsInTwoRowsOf640By512()
         Using form As MainForm = StartOn(Levels.Standard)
             Preview(form, "TXMB", "back")

@@ -17,6 +17,11 @@ Public Class StartTests
             Assert.Equal({"Could not identify the selected data file."}, answers.Messages.ToArray())
             Assert.Empty(answers.Files)
             Assert.Equal("-Chapter 01: Trial Run", Ctl(Of Label)(form, "LabelLevelName").Text)
+            ' Opened later with the Open button, it leaves the loaded level in use.
+            answers.Files.Enqueue(notLevel)
+            Raise(Ctl(Of Label)(form, "ButtonOpen"), "OnClick")
+            Preview(form, "TXMP", "wall_4444")
+            Assert.Equal(54 + 32 * 32 * 4, TempImage().Length)
         End Using
     End Sub
 
@@ -35,6 +40,13 @@ Public Class StartTests
             Assert.Equal(Win(Path.GetDirectoryName(dat)), Dirs(dialog).Path)
             Assert.Equal(Win(Path.GetDirectoryName(dat)), Files(dialog).Path)
             Assert.Contains("level8_Final.dat", Files(dialog).Items.Cast(Of String)())
+        End Using
+        ' A name of another length works the same.
+        dat = other.Save(LevelWriter.NewFolder(), "test")
+        StartOn(dat).Dispose()
+        Using dialog As New OpenFileDlg
+            dialog.Show()
+            Assert.Equal(Win(Path.GetDirectoryName(dat)), Files(dialog).Path)
         End Using
     End Sub
 

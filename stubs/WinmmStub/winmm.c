@@ -5,12 +5,12 @@
 #include <stdint.h>
 #include <stdio.h>
 
-int64_t sndPlaySoundA(const char *name, int64_t flags)
+int32_t sndPlaySoundA(const char *name, uint32_t flags)
 {
     if (name == NULL || *name == '\0')
-        fprintf(stderr, "sndPlaySound: stop, flags %lld\n", (long long)flags);
+        fprintf(stderr, "sndPlaySound: stop, flags %u\n", (unsigned)flags);
     else
-        fprintf(stderr, "sndPlaySound: play %s, flags %lld\n", name, (long long)flags);
+        fprintf(stderr, "sndPlaySound: play %s, flags %u\n", name, (unsigned)flags);
     fflush(stderr);
     return 1;
 }
