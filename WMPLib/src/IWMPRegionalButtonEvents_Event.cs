@@ -2,7 +2,7 @@ namespace WMPLib
 {
     /// <summary>
     /// The regional button's events on the managed side, one per handler signature of
-    /// Seal.Widget.WMP.cs; WMPRegionalButtonClass raises them.
+    /// RegionalButtonDelegatesAndSettings.cs; WMPRegionalButtonClass raises them.
     /// </summary>
     public interface IWMPRegionalButtonEvents_Event
     {
