@@ -134,7 +134,7 @@ Public Class MainForm
             OpenRsrcFileDlgBox.Dispose()
             ' The form is hidden while the modal loading screen reads the file.
             Me.Hide()
-            LunchLoadingScreen()
+            LaunchLoadingScreen()
             ' A file that is not recognized leaves the level already loaded, if any, in use.
             If DataFilePath = "Repeat" And LoadedFilePath <> "" Then DataFilePath = LoadedFilePath
             Me.Show()
@@ -724,7 +724,7 @@ Public Class MainForm
         iSNDD = 0
     End Sub
 
-    Private Sub LunchLoadingScreen()
+    Private Sub LaunchLoadingScreen()
         ' The first four bytes of the data file, read as a little-endian Integer, must equal this
         ' value. Any other value, or a failed read (which returns 0), rejects the file.
         If ReadFileID() = 870065951 Then
@@ -841,22 +841,22 @@ Public Class MainForm
         ' Other format codes are not decoded and return False.
         If ImgFormat = 00 Then
             'WIDTHXHEIGHT (4444)
-            If FormatA(ImgWidth, ImgHeight, ImgDataPos) = False Then
+            If Format4444(ImgWidth, ImgHeight, ImgDataPos) = False Then
                 Return False
             End If
         ElseIf ImgFormat = 01 OrElse ImgFormat = 02 Then
             'WIDTHXHEIGHT (555)
-            If FormatB(ImgWidth, ImgHeight, ImgDataPos) = False Then
+            If Format555(ImgWidth, ImgHeight, ImgDataPos) = False Then
                 Return False
             End If
         ElseIf ImgFormat = 08 Then
             'WIDTHXHEIGHT (ARGB8)
-            If FormatC(ImgWidth, ImgHeight, ImgDataPos) = False Then
+            If FormatARGB8(ImgWidth, ImgHeight, ImgDataPos) = False Then
                 Return False
             End If
         ElseIf ImgFormat = 09 Then
             'WIDTHXHEIGHT (DXT1)
-            If FormatD(ImgWidth, ImgHeight, ImgDataPos) = False Then
+            If FormatDXT1(ImgWidth, ImgHeight, ImgDataPos) = False Then
                 Return False
             End If
         Else
@@ -1115,9 +1115,9 @@ Public Class MainForm
 
 #Region " Cool Low Level Code (Image Conversion)"
 
-#Region "FormatA"
+#Region "Format4444"
     'UNCOMPRESSED
-    Private Function FormatA _
+    Private Function Format4444 _
     (ByVal ImgWidth As Integer, ByVal ImgHeight As Integer, _
      ByVal ImgDataPos As Integer) _
     As Boolean
@@ -1155,9 +1155,9 @@ Public Class MainForm
     End Function
 #End Region
 
-#Region "FormatB"
+#Region "Format555"
     'UNCOMPRESSED
-    Private Function FormatB _
+    Private Function Format555 _
     (ByVal ImgWidth As Integer, ByVal ImgHeight As Integer, _
      ByVal ImgDataPos As Integer) _
      As Boolean
@@ -1181,7 +1181,7 @@ Public Class MainForm
             For ix = 0 To ImgWidth - 1
 
                 ' Formats 1 and 2 both arrive here and use the 555 layout with the top bit as
-                ' alpha. Rows are flipped bottom-up as in FormatA.
+                ' alpha. Rows are flipped bottom-up as in Format4444.
                 rBGRQ(ImgWidth * (ImgHeight - 1 - jx) + ix).RGBb = Blue555(rsrcRawDataInt32(ImgWidth * jx + ix))
                 rBGRQ(ImgWidth * (ImgHeight - 1 - jx) + ix).RGBg = Green555(rsrcRawDataInt32(ImgWidth * jx + ix))
                 rBGRQ(ImgWidth * (ImgHeight - 1 - jx) + ix).RGBr = Red555(rsrcRawDataInt32(ImgWidth * jx + ix))
@@ -1193,9 +1193,9 @@ Public Class MainForm
     End Function
 #End Region
 
-#Region " FormatC "
+#Region " FormatARGB8 "
     'UNCOMPRESSED
-    Private Function FormatC _
+    Private Function FormatARGB8 _
     (ByVal ImgWidth As Integer, ByVal ImgHeight As Integer, _
      ByVal ImgDataPos As Integer) _
      As Boolean
@@ -1219,9 +1219,9 @@ Public Class MainForm
     End Function
 #End Region
 
-#Region " FormatD "
+#Region " FormatDXT1 "
     'COMPRESSED
-    Private Function FormatD _
+    Private Function FormatDXT1 _
     (ByVal ImgWidth As Integer, ByVal ImgHeight As Integer, _
      ByVal ImgDataPos As Integer) _
      As Boolean
@@ -1249,7 +1249,7 @@ Public Class MainForm
         Dim bsColors(4) As BGRQ
         Dim bsPixels(16) As Byte
         ReDim rBGRQ(ImgWidth * ImgHeight - 1)
-        Dim DumbBGRQ(ImgWidth * ImgHeight - 1) As BGRQ
+        Dim DecodedBGRQ(ImgWidth * ImgHeight - 1) As BGRQ
         ' Each compressed block covers a 4x4 tile, so there are width*height/16 blocks; a 256x256
         ' texture has 4096.
         For iy = 0 To (ImgHeight * ImgWidth) / 16 - 1
@@ -1303,31 +1303,31 @@ Public Class MainForm
                 ' Pixel1, the last byte read, supplies the bottom row of the tile and Pixel4, the
                 ' first byte read, the top row. Within a byte the lowest bits go to the leftmost
                 ' column.
-                DumbBGRQ((iRow + 3) * ImgWidth + iColn + jx).RGBb = bsColors(bsPixels(16 - jx)).RGBb
-                DumbBGRQ((iRow + 3) * ImgWidth + iColn + jx).RGBg = bsColors(bsPixels(16 - jx)).RGBg
-                DumbBGRQ((iRow + 3) * ImgWidth + iColn + jx).RGBr = bsColors(bsPixels(16 - jx)).RGBr
-                DumbBGRQ((iRow + 3) * ImgWidth + iColn + jx).RGBa = bsColors(bsPixels(16 - jx)).RGBa
+                DecodedBGRQ((iRow + 3) * ImgWidth + iColn + jx).RGBb = bsColors(bsPixels(16 - jx)).RGBb
+                DecodedBGRQ((iRow + 3) * ImgWidth + iColn + jx).RGBg = bsColors(bsPixels(16 - jx)).RGBg
+                DecodedBGRQ((iRow + 3) * ImgWidth + iColn + jx).RGBr = bsColors(bsPixels(16 - jx)).RGBr
+                DecodedBGRQ((iRow + 3) * ImgWidth + iColn + jx).RGBa = bsColors(bsPixels(16 - jx)).RGBa
             Next jx
 
             For jx = 0 To 3
-                DumbBGRQ((iRow + 2) * ImgWidth + iColn + jx).RGBb = bsColors(bsPixels(12 - jx)).RGBb
-                DumbBGRQ((iRow + 2) * ImgWidth + iColn + jx).RGBg = bsColors(bsPixels(12 - jx)).RGBg
-                DumbBGRQ((iRow + 2) * ImgWidth + iColn + jx).RGBr = bsColors(bsPixels(12 - jx)).RGBr
-                DumbBGRQ((iRow + 2) * ImgWidth + iColn + jx).RGBa = bsColors(bsPixels(12 - jx)).RGBa
+                DecodedBGRQ((iRow + 2) * ImgWidth + iColn + jx).RGBb = bsColors(bsPixels(12 - jx)).RGBb
+                DecodedBGRQ((iRow + 2) * ImgWidth + iColn + jx).RGBg = bsColors(bsPixels(12 - jx)).RGBg
+                DecodedBGRQ((iRow + 2) * ImgWidth + iColn + jx).RGBr = bsColors(bsPixels(12 - jx)).RGBr
+                DecodedBGRQ((iRow + 2) * ImgWidth + iColn + jx).RGBa = bsColors(bsPixels(12 - jx)).RGBa
             Next jx
 
             For jx = 0 To 3
-                DumbBGRQ((iRow + 1) * ImgWidth + iColn + jx).RGBb = bsColors(bsPixels(8 - jx)).RGBb
-                DumbBGRQ((iRow + 1) * ImgWidth + iColn + jx).RGBg = bsColors(bsPixels(8 - jx)).RGBg
-                DumbBGRQ((iRow + 1) * ImgWidth + iColn + jx).RGBr = bsColors(bsPixels(8 - jx)).RGBr
-                DumbBGRQ((iRow + 1) * ImgWidth + iColn + jx).RGBa = bsColors(bsPixels(8 - jx)).RGBa
+                DecodedBGRQ((iRow + 1) * ImgWidth + iColn + jx).RGBb = bsColors(bsPixels(8 - jx)).RGBb
+                DecodedBGRQ((iRow + 1) * ImgWidth + iColn + jx).RGBg = bsColors(bsPixels(8 - jx)).RGBg
+                DecodedBGRQ((iRow + 1) * ImgWidth + iColn + jx).RGBr = bsColors(bsPixels(8 - jx)).RGBr
+                DecodedBGRQ((iRow + 1) * ImgWidth + iColn + jx).RGBa = bsColors(bsPixels(8 - jx)).RGBa
             Next jx
 
             For jx = 0 To 3
-                DumbBGRQ((iRow + 0) * ImgWidth + iColn + jx).RGBb = bsColors(bsPixels(4 - jx)).RGBb
-                DumbBGRQ((iRow + 0) * ImgWidth + iColn + jx).RGBg = bsColors(bsPixels(4 - jx)).RGBg
-                DumbBGRQ((iRow + 0) * ImgWidth + iColn + jx).RGBr = bsColors(bsPixels(4 - jx)).RGBr
-                DumbBGRQ((iRow + 0) * ImgWidth + iColn + jx).RGBa = bsColors(bsPixels(4 - jx)).RGBa
+                DecodedBGRQ((iRow + 0) * ImgWidth + iColn + jx).RGBb = bsColors(bsPixels(4 - jx)).RGBb
+                DecodedBGRQ((iRow + 0) * ImgWidth + iColn + jx).RGBg = bsColors(bsPixels(4 - jx)).RGBg
+                DecodedBGRQ((iRow + 0) * ImgWidth + iColn + jx).RGBr = bsColors(bsPixels(4 - jx)).RGBr
+                DecodedBGRQ((iRow + 0) * ImgWidth + iColn + jx).RGBa = bsColors(bsPixels(4 - jx)).RGBa
             Next jx
 
             ' Tiles are laid left to right. When the column reaches the width, the next tile row
@@ -1342,13 +1342,13 @@ Public Class MainForm
         Next iy
 
         ' Reversing the whole pixel order puts the last decoded pixel first; in an 8x8 image
-        ' DumbBGRQ(63) becomes rBGRQ(0). This reverses both the row order and the order of pixels
+        ' DecodedBGRQ(63) becomes rBGRQ(0). This reverses both the row order and the order of pixels
         ' within each row.
         For kx = 0 To (ImgWidth * ImgHeight) - 1
-            rBGRQ(kx).RGBb = DumbBGRQ(ImgHeight * ImgWidth - 1 - kx).RGBb
-            rBGRQ(kx).RGBg = DumbBGRQ(ImgHeight * ImgWidth - 1 - kx).RGBg
-            rBGRQ(kx).RGBr = DumbBGRQ(ImgHeight * ImgWidth - 1 - kx).RGBr
-            rBGRQ(kx).RGBa = DumbBGRQ(ImgHeight * ImgWidth - 1 - kx).RGBa
+            rBGRQ(kx).RGBb = DecodedBGRQ(ImgHeight * ImgWidth - 1 - kx).RGBb
+            rBGRQ(kx).RGBg = DecodedBGRQ(ImgHeight * ImgWidth - 1 - kx).RGBg
+            rBGRQ(kx).RGBr = DecodedBGRQ(ImgHeight * ImgWidth - 1 - kx).RGBr
+            rBGRQ(kx).RGBa = DecodedBGRQ(ImgHeight * ImgWidth - 1 - kx).RGBa
             Call ProgressBarPicBox.PerformStep()
         Next kx
         Return True

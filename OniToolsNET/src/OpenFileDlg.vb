@@ -46,7 +46,7 @@ Public Class OpenFileDlg
         ComboBoxDrives.BackColor = Color.Black
         ComboBoxDrives.DropDownStyle = ComboBoxStyle.DropDownList
     End Sub
-    Private Sub ListBoxDrives_SelectedValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxDrives.SelectedValueChanged
+    Private Sub ComboBoxDrives_SelectedValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxDrives.SelectedValueChanged
         ' Set new path to drive.
         DirListBoxMain.Path = ComboBoxDrives.Drive
         FileListBoxMain.Path = DirListBoxMain.Path
