@@ -70,26 +70,26 @@ Public Class ExportFileDlg
     Private Sub ButtonExport_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonExport.MouseEnter
         ' The hover image is read from disk on every mouse enter; the one it replaces is disposed.
         ButtonExport.Image.Dispose()
-        ButtonExport.Image = Image.FromFile((Application.StartupPath & "/resx/resx01.rsrc"))
+        ButtonExport.Image = Image.FromFile(Application.StartupPath & "/resx/resx01.rsrc")
         ButtonExport.ForeColor = System.Drawing.Color.LightGray
     End Sub
 
     Private Sub ButtonExport_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonExport.MouseLeave
         ButtonExport.Image.Dispose()
-        ButtonExport.Image = Image.FromFile((Application.StartupPath & "/resx/resx00.rsrc"))
+        ButtonExport.Image = Image.FromFile(Application.StartupPath & "/resx/resx00.rsrc")
         ButtonExport.ForeColor = System.Drawing.Color.DarkOrange
 
     End Sub
 
     Private Sub ButtonCancel_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCancel.MouseEnter
         ButtonCancel.Image.Dispose()
-        ButtonCancel.Image = Image.FromFile((Application.StartupPath & "/resx/resx01.rsrc"))
+        ButtonCancel.Image = Image.FromFile(Application.StartupPath & "/resx/resx01.rsrc")
         ButtonCancel.ForeColor = System.Drawing.Color.LightGray
     End Sub
 
     Private Sub ButtonCancel_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCancel.MouseLeave
         ButtonCancel.Image.Dispose()
-        ButtonCancel.Image = Image.FromFile((Application.StartupPath & "/resx/resx00.rsrc"))
+        ButtonCancel.Image = Image.FromFile(Application.StartupPath & "/resx/resx00.rsrc")
         ButtonCancel.ForeColor = System.Drawing.Color.DarkOrange
     End Sub
 

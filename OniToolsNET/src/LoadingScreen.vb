@@ -137,7 +137,7 @@ Public Class LoadingScreen
     Public Function ReadResourceIndex(ByVal DataFilePath As String)
 
         ' Go to the start of the datafile in reader...
-        BinaryReader.BaseStream.Seek(0, 0)
+        BinaryReader.BaseStream.Seek(0, SeekOrigin.Begin)
 
         ' ReadTheDataFileHead for public use...
         FileHeader.FileIDNumb = BinaryReader.ReadInt32()
@@ -285,19 +285,19 @@ Public Class LoadingScreen
                 rTXMP(iTXMP - 1).rsrcNamOff = BinaryReader.ReadInt32 + FileHeader.FileNameOf
 
                 ' Read the first set of data from the file...
-                BinaryReader.BaseStream.Seek(CType(rTXMP(iTXMP - 1).rsrcDatOff, Integer), 0)
+                BinaryReader.BaseStream.Seek(rTXMP(iTXMP - 1).rsrcDatOff, SeekOrigin.Begin)
                 rTXMP(iTXMP - 1).rsrcIDNumb = BinaryReader.ReadInt32
                 ' Texture fields sit at fixed offsets from the data start: width +140, height
                 ' +142, format +144, and data position +156 after the 8-byte skip.
-                BinaryReader.BaseStream.Seek((rTXMP(iTXMP - 1).rsrcDatOff + 140), 0)
-                rTXMP(iTXMP - 1).rsrcWidthX = CType(BinaryReader.ReadInt16, Short)
-                rTXMP(iTXMP - 1).rsrcHeight = CType(BinaryReader.ReadInt16, Short)
+                BinaryReader.BaseStream.Seek(rTXMP(iTXMP - 1).rsrcDatOff + 140, SeekOrigin.Begin)
+                rTXMP(iTXMP - 1).rsrcWidthX = BinaryReader.ReadInt16
+                rTXMP(iTXMP - 1).rsrcHeight = BinaryReader.ReadInt16
                 rTXMP(iTXMP - 1).rsrcFormat = BinaryReader.ReadInt32
                 BinaryReader.BaseStream.Seek(8, SeekOrigin.Current)
                 rTXMP(iTXMP - 1).rsrcDatPos = BinaryReader.ReadInt32
 
                 ' Reach is the nameoff position, resource names can be stored here.
-                BinaryReader.BaseStream.Seek(CType(rTXMP(iTXMP - 1).rsrcNamOff, Integer), SeekOrigin.Begin)
+                BinaryReader.BaseStream.Seek(rTXMP(iTXMP - 1).rsrcNamOff, SeekOrigin.Begin)
                 ' A stored name offset of zero means no name, so one is built from the ID instead.
                 If rTXMP(iTXMP - 1).rsrcNamOff = FileHeader.FileNameOf Then
                     rTXMP(iTXMP - 1).rsrcNameSz = Format((rTXMP(iTXMP - 1).rsrcIDNumb), "ANIM ID: 0000000")
@@ -307,7 +307,7 @@ Public Class LoadingScreen
 
 
                 ' Reset position of the reader to the beginning of current code map...
-                BinaryReader.BaseStream.Seek(CType(rsrcCurPos, Integer), 0)
+                BinaryReader.BaseStream.Seek(rsrcCurPos, SeekOrigin.Begin)
 
             Case "TXMB"
                 ' Enlarge the structure...
@@ -318,13 +318,13 @@ Public Class LoadingScreen
                 rTXMB(iTXMB - 1).rsrcNamOff = BinaryReader.ReadInt32 + FileHeader.FileNameOf
 
                 ' Read the idnumbers and dimensions...
-                BinaryReader.BaseStream.Seek(CType(rTXMB(iTXMB - 1).rsrcDatOff, Integer), SeekOrigin.Begin)
+                BinaryReader.BaseStream.Seek(rTXMB(iTXMB - 1).rsrcDatOff, SeekOrigin.Begin)
                 rTXMB(iTXMB - 1).rsrcIDNumb = BinaryReader.ReadInt32
                 ' Skips to width at +16 and height at +18; the next skip puts the six Int32 values
                 ' at +32 through +52.
                 BinaryReader.BaseStream.Seek(12, SeekOrigin.Current)
-                rTXMB(iTXMB - 1).rsrcWidthX = CType(BinaryReader.ReadInt16, Short)
-                rTXMB(iTXMB - 1).rsrcHeight = CType(BinaryReader.ReadInt16, Short)
+                rTXMB(iTXMB - 1).rsrcWidthX = BinaryReader.ReadInt16
+                rTXMB(iTXMB - 1).rsrcHeight = BinaryReader.ReadInt16
                 BinaryReader.BaseStream.Seek(12, SeekOrigin.Current)
                 rTXMB(iTXMB - 1).rsrcTXMP00 = BinaryReader.ReadInt32
                 rTXMB(iTXMB - 1).rsrcTXMP01 = BinaryReader.ReadInt32
@@ -334,11 +334,11 @@ Public Class LoadingScreen
                 rTXMB(iTXMB - 1).rsrcTXMP05 = BinaryReader.ReadInt32
 
                 ' Read the necessary rsrc names...
-                BinaryReader.BaseStream.Seek(CType(rTXMB(iTXMB - 1).rsrcNamOff, Integer), SeekOrigin.Begin)
+                BinaryReader.BaseStream.Seek(rTXMB(iTXMB - 1).rsrcNamOff, SeekOrigin.Begin)
                 rTXMB(iTXMB - 1).rsrcNameSz = ReadRsrcName()
 
                 ' Reset position of the reader to the beginning of current code map...
-                BinaryReader.BaseStream.Seek(CType(rsrcCurPos, Integer), 0)
+                BinaryReader.BaseStream.Seek(rsrcCurPos, SeekOrigin.Begin)
 
             Case "SNDD"
                 ' Enlarge the resource structure to accommodate additional records.
@@ -349,7 +349,7 @@ Public Class LoadingScreen
                 rSNDD(iSNDD - 1).rsrcNamOff = BinaryReader.ReadInt32 + FileHeader.FileNameOf
 
                 ' Read the first set of data from the file...
-                BinaryReader.BaseStream.Seek(CType(rSNDD(iSNDD - 1).rsrcDatOff, Integer), 0)
+                BinaryReader.BaseStream.Seek(rSNDD(iSNDD - 1).rsrcDatOff, SeekOrigin.Begin)
                 rSNDD(iSNDD - 1).rsrcIDNumb = BinaryReader.ReadInt32
                 ' Offsets from the data start: flag +8, channels through bits per sample +12 to
                 ' +28, seven Int32 values +32 to +56, the Int16 at +60, then size +64 and data
@@ -374,11 +374,11 @@ Public Class LoadingScreen
                 rSNDD(iSNDD - 1).rsrcDatPos = BinaryReader.ReadInt32
 
                 ' Reach is the nameoff position, resource names can be stored here.
-                BinaryReader.BaseStream.Seek(CType(rSNDD(iSNDD - 1).rsrcNamOff, Integer), SeekOrigin.Begin)
+                BinaryReader.BaseStream.Seek(rSNDD(iSNDD - 1).rsrcNamOff, SeekOrigin.Begin)
                 rSNDD(iSNDD - 1).rsrcNameSz = ReadRsrcName()
 
                 ' Reset position of the reader to the beginning of current code map...
-                BinaryReader.BaseStream.Seek(CType(rsrcCurPos, Integer), 0)
+                BinaryReader.BaseStream.Seek(rsrcCurPos, SeekOrigin.Begin)
         End Select
         ' Jump past the rescode and resname fields.
         BinaryReader.BaseStream.Seek(16, SeekOrigin.Current)
@@ -392,14 +392,14 @@ Public Class LoadingScreen
         ' Verify an input header type, enlarge the resource structure to accommodate additional records.
         Select Case rsrcCode
             Case "TXMP"
-                iTXMP += CType(1, Int16)
+                iTXMP += 1
                 ' Sized to count+1 elements, which leaves one spare empty slot at the end.
                 ReDim Preserve rTXMP(iTXMP)
             Case "TXMB"
-                iTXMB += CType(1, Int16)
+                iTXMB += 1
                 ReDim Preserve rTXMB(iTXMB)
             Case "SNDD"
-                iSNDD += CType(1, Int16)
+                iSNDD += 1
                 ReDim Preserve rSNDD(iSNDD)
         End Select
     End Sub

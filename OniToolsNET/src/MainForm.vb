@@ -28,7 +28,6 @@ Public Class MainForm
 
     Private BinaryReader As BinaryReader
     Private BinaryStream As FileStream
-    Private FileIO As File
 
     Private DataFilePath As String
     Private rTXMP() As TXMP
@@ -101,21 +100,18 @@ Public Class MainForm
         (ByVal sender As System.Object, ByVal e As System.EventArgs) _
         Handles CheckBoxLoop.CheckedChanged
 
-        Dim bLoop As Boolean = True
-        Dim strLop As String = ""
-        sndPlaySound(strLop, 1 Or SND_LOOP Or SND_NODEFAULT)
-        If CheckBoxLoop.Checked = bLoop Then
-            ' &H8 makes playback repeat. It only works with the asynchronous flag 1 that every
-            ' play call includes.
+        sndPlaySound("", SND_ASYNC Or SND_LOOP Or SND_NODEFAULT)
+        If CheckBoxLoop.Checked Then
+            ' &H8 makes playback repeat. It only works with the asynchronous flag SND_ASYNC that
+            ' every play call includes.
             SND_LOOP = &H8
         Else
             SND_LOOP = SND_SYNC
         End If
 
-        strLop = Application.StartupPath & "\TEMP_FILE.WAV"
         ' SND_NODEFAULT keeps this call silent when no sound has been previewed and the temp wave
         ' is missing, instead of playing the system default sound.
-        sndPlaySound(strLop, 1 Or SND_LOOP Or SND_NODEFAULT)
+        sndPlaySound(Application.StartupPath & "\TEMP_FILE.WAV", SND_ASYNC Or SND_LOOP Or SND_NODEFAULT)
     End Sub
 #End Region
 
@@ -188,7 +184,7 @@ Public Class MainForm
         'CHECK RESOURCE TYPE AND READ HEADER
         If ComboBoxFilter.Text = "TXMP" Then
             For ix = 0 To iTXMP - 1
-                If rTXMP(ix).rsrcNameSz = SelectedRsrc Or rTXMP(ix).rsrcNameSz = SelectedRsrc Then
+                If rTXMP(ix).rsrcNameSz = SelectedRsrc Then
                     Dim fs As FileStream = _
                     New FileStream(Application.StartupPath & _
                     "\TEMP_FILE.TMP", FileMode.OpenOrCreate, FileAccess.Write)
@@ -395,11 +391,10 @@ Public Class MainForm
                     Image.FromFile(Application.StartupPath & "/resx/resx17.rsrc")
 
                     'PLAY WAVE
-                    Dim strLop As String = _
-                    Application.StartupPath & "\TEMP_FILE.WAV"
-                    ' Flag 1 plays asynchronously so the form stays responsive. SND_LOOP follows
-                    ' the check box.
-                    sndPlaySound(strLop, 1 Or SND_LOOP Or SND_NODEFAULT)
+                    ' SND_ASYNC plays asynchronously so the form stays responsive. SND_LOOP
+                    ' follows the check box.
+                    sndPlaySound(Application.StartupPath & "\TEMP_FILE.WAV", _
+                    SND_ASYNC Or SND_LOOP Or SND_NODEFAULT)
                     ' Export copies the temp wave written here, so it is allowed only from this
                     ' point. Open, Preview and a filter change set this back to False.
                     SndPlayed = True
@@ -425,9 +420,8 @@ Public Class MainForm
         If ComboBoxFilter.Text = "SNDD" Then
             ' Replaces the last three characters of the name with "wav". SelectedRsrc still
             ' carries its four-letter type prefix.
-            Dim FileName As String = _
+            ExportFileDlgBox.DefaultFileName = _
             Strings.Left(SelectedRsrc, SelectedRsrc.Length - 3) & "wav"
-            ExportFileDlgBox.DefaultFileName = FileName
         End If
 
         If ExportFileDlgBox.ShowDialog() = DialogResult.OK Then
@@ -539,7 +533,7 @@ Public Class MainForm
 
         Dim Rsrc As String
         Dim ix As Integer
-        Dim FormattedFileSize, FormattedFileSize1 As String
+        Dim FormattedFileSize As String
 
         If ComboBoxFilter.Text = "TXMP" Then
             ' Rebuilds the full resource name that was stripped for display, so it matches
@@ -558,8 +552,7 @@ Public Class MainForm
 
         If ComboBoxFilter.Text = "TXMP" Then
             For ix = 0 To iTXMP - 1
-                If rTXMP(ix).rsrcNameSz = SelectedRsrc Or _
-                       rTXMP(ix).rsrcNameSz = SelectedRsrc Then
+                If rTXMP(ix).rsrcNameSz = SelectedRsrc Then
                     ' This uses the same size formula as the preview header, in kilobytes: 128x128
                     ' gives 65590 bytes, shown as 64.05 Kb.
                     FormattedFileSize = Format((54 + (rTXMP(ix).rsrcWidthX * _
@@ -583,10 +576,10 @@ Public Class MainForm
                 If rSNDD(ix).rsrcNameSz = SelectedRsrc Then
                     ' Data size plus 70 is the length field written in the wave header, 8 bytes
                     ' less than the whole file.
-                    FormattedFileSize1 = _
+                    FormattedFileSize = _
                     Format((rSNDD(ix).rsrcSizeOr + 70) / 1024, "####.00")
                     LabelRsrcProperties.Text = _
-                    "Size: " & FormattedFileSize1 & " Kb"
+                    "Size: " & FormattedFileSize & " Kb"
                     Exit For
                 End If
             Next ix
@@ -938,7 +931,7 @@ Public Class MainForm
             (rsrcTXMP00, rsrcTXMP01, rsrcTXMP02, rsrcTXMP03, rsrcTXMP04, rsrcTXMP05)
 
         rsrcBinaryReader.BaseStream.Seek(rsrcTXMPdata(0), IO.SeekOrigin.Begin)
-        Dim ix, jx, PixelPosition, iy As Integer
+        Dim ix, PixelPosition As Integer
         ' The color arrays are filled from index 1, so index 0 stays 0. Source rows are read as
         ' 256*ix + PixelPosition; with PixelPosition from 1, row 1 reads 257 to 512.
         For ix = 1 To 65536
@@ -966,9 +959,6 @@ Public Class MainForm
         Next ix
         rsrcBinaryReader.Close()
 
-        iy = 640
-        jx = 256
-
         ReDim MtrxImg00(ImgWidth * ImgHeight)
         ReDim MtrxImg01(ImgWidth * ImgHeight)
         ReDim rBGRQ(ImgWidth * ImgHeight * 2)
@@ -979,35 +969,35 @@ Public Class MainForm
                 ' Destination row 255-ix puts the first source row at the bottom, because bitmap
                 ' rows are stored bottom-up. The three textures sit at column offsets 0, 256 and
                 ' 512, giving 256+256+128 = 640 pixels.
-                MtrxImg00(iy * (jx - 1 - ix) + (PixelPosition + 0)).RGBb = _
+                MtrxImg00(ImgWidth * (ImgHeight - 1 - ix) + (PixelPosition + 0)).RGBb = _
                 Blue555(Color1(256 * ix + PixelPosition))
-                MtrxImg00(iy * (jx - 1 - ix) + (PixelPosition + 0)).RGBg = _
+                MtrxImg00(ImgWidth * (ImgHeight - 1 - ix) + (PixelPosition + 0)).RGBg = _
                 Green555(Color1(256 * ix + PixelPosition))
-                MtrxImg00(iy * (jx - 1 - ix) + (PixelPosition + 0)).RGBr = _
+                MtrxImg00(ImgWidth * (ImgHeight - 1 - ix) + (PixelPosition + 0)).RGBr = _
                 Red555(Color1(256 * ix + PixelPosition))
-                MtrxImg00(iy * (jx - 1 - ix) + (PixelPosition + 0)).RGBa = _
+                MtrxImg00(ImgWidth * (ImgHeight - 1 - ix) + (PixelPosition + 0)).RGBa = _
                 Alpha555(Color1(256 * ix + PixelPosition))
             Next PixelPosition
 
             For PixelPosition = 1 To 256
-                MtrxImg00(iy * (jx - 1 - ix) + (PixelPosition + 256)).RGBb = _
+                MtrxImg00(ImgWidth * (ImgHeight - 1 - ix) + (PixelPosition + 256)).RGBb = _
                 Blue555(Color2(256 * ix + PixelPosition))
-                MtrxImg00(iy * (jx - 1 - ix) + (PixelPosition + 256)).RGBg = _
+                MtrxImg00(ImgWidth * (ImgHeight - 1 - ix) + (PixelPosition + 256)).RGBg = _
                 Green555(Color2(256 * ix + PixelPosition))
-                MtrxImg00(iy * (jx - 1 - ix) + (PixelPosition + 256)).RGBr = _
+                MtrxImg00(ImgWidth * (ImgHeight - 1 - ix) + (PixelPosition + 256)).RGBr = _
                 Red555(Color2(256 * ix + PixelPosition))
-                MtrxImg00(iy * (jx - 1 - ix) + (PixelPosition + 256)).RGBa = _
+                MtrxImg00(ImgWidth * (ImgHeight - 1 - ix) + (PixelPosition + 256)).RGBa = _
                 Alpha555(Color2(256 * ix + PixelPosition))
             Next PixelPosition
 
             For PixelPosition = 1 To 128
-                MtrxImg00(iy * (jx - 1 - ix) + (PixelPosition + 512)).RGBb = _
+                MtrxImg00(ImgWidth * (ImgHeight - 1 - ix) + (PixelPosition + 512)).RGBb = _
                 Blue555(Color3(128 * ix + PixelPosition))
-                MtrxImg00(iy * (jx - 1 - ix) + (PixelPosition + 512)).RGBg = _
+                MtrxImg00(ImgWidth * (ImgHeight - 1 - ix) + (PixelPosition + 512)).RGBg = _
                 Green555(Color3(128 * ix + PixelPosition))
-                MtrxImg00(iy * (jx - 1 - ix) + (PixelPosition + 512)).RGBr = _
+                MtrxImg00(ImgWidth * (ImgHeight - 1 - ix) + (PixelPosition + 512)).RGBr = _
                 Red555(Color3(128 * ix + PixelPosition))
-                MtrxImg00(iy * (jx - 1 - ix) + (PixelPosition + 512)).RGBa = _
+                MtrxImg00(ImgWidth * (ImgHeight - 1 - ix) + (PixelPosition + 512)).RGBa = _
                 Alpha555(Color3(128 * ix + PixelPosition))
             Next PixelPosition
             ProgressBarPicBox.PerformStep()
@@ -1015,35 +1005,35 @@ Public Class MainForm
 
         For ix = 0 To 255
             For PixelPosition = 1 To 256
-                MtrxImg01(iy * (jx - 1 - ix) + (PixelPosition + 0)).RGBb = _
+                MtrxImg01(ImgWidth * (ImgHeight - 1 - ix) + (PixelPosition + 0)).RGBb = _
                 Blue555(Color4(256 * ix + PixelPosition))
-                MtrxImg01(iy * (jx - 1 - ix) + (PixelPosition + 0)).RGBg = _
+                MtrxImg01(ImgWidth * (ImgHeight - 1 - ix) + (PixelPosition + 0)).RGBg = _
                 Green555(Color4(256 * ix + PixelPosition))
-                MtrxImg01(iy * (jx - 1 - ix) + (PixelPosition + 0)).RGBr = _
+                MtrxImg01(ImgWidth * (ImgHeight - 1 - ix) + (PixelPosition + 0)).RGBr = _
                 Red555(Color4(256 * ix + PixelPosition))
-                MtrxImg01(iy * (jx - 1 - ix) + (PixelPosition + 0)).RGBa = _
+                MtrxImg01(ImgWidth * (ImgHeight - 1 - ix) + (PixelPosition + 0)).RGBa = _
                 Alpha555(Color4(256 * ix + PixelPosition))
             Next PixelPosition
 
             For PixelPosition = 1 To 256
-                MtrxImg01(iy * (jx - 1 - ix) + (PixelPosition + 256)).RGBb = _
+                MtrxImg01(ImgWidth * (ImgHeight - 1 - ix) + (PixelPosition + 256)).RGBb = _
                 Blue555(Color5(256 * ix + PixelPosition))
-                MtrxImg01(iy * (jx - 1 - ix) + (PixelPosition + 256)).RGBg = _
+                MtrxImg01(ImgWidth * (ImgHeight - 1 - ix) + (PixelPosition + 256)).RGBg = _
                 Green555(Color5(256 * ix + PixelPosition))
-                MtrxImg01(iy * (jx - 1 - ix) + (PixelPosition + 256)).RGBr = _
+                MtrxImg01(ImgWidth * (ImgHeight - 1 - ix) + (PixelPosition + 256)).RGBr = _
                 Red555(Color5(256 * ix + PixelPosition))
-                MtrxImg01(iy * (jx - 1 - ix) + (PixelPosition + 256)).RGBa = _
+                MtrxImg01(ImgWidth * (ImgHeight - 1 - ix) + (PixelPosition + 256)).RGBa = _
                 Alpha555(Color5(256 * ix + PixelPosition))
             Next PixelPosition
 
             For PixelPosition = 1 To 128
-                MtrxImg01(iy * (jx - 1 - ix) + (PixelPosition + 512)).RGBb = _
+                MtrxImg01(ImgWidth * (ImgHeight - 1 - ix) + (PixelPosition + 512)).RGBb = _
                 Blue555(Color6(128 * ix + PixelPosition))
-                MtrxImg01(iy * (jx - 1 - ix) + (PixelPosition + 512)).RGBg = _
+                MtrxImg01(ImgWidth * (ImgHeight - 1 - ix) + (PixelPosition + 512)).RGBg = _
                 Green555(Color6(128 * ix + PixelPosition))
-                MtrxImg01(iy * (jx - 1 - ix) + (PixelPosition + 512)).RGBr = _
+                MtrxImg01(ImgWidth * (ImgHeight - 1 - ix) + (PixelPosition + 512)).RGBr = _
                 Red555(Color6(128 * ix + PixelPosition))
-                MtrxImg01(iy * (jx - 1 - ix) + (PixelPosition + 512)).RGBa = _
+                MtrxImg01(ImgWidth * (ImgHeight - 1 - ix) + (PixelPosition + 512)).RGBa = _
                 Alpha555(Color6(128 * ix + PixelPosition))
             Next PixelPosition
             ProgressBarPicBox.PerformStep()
@@ -1051,16 +1041,16 @@ Public Class MainForm
 
 
         'COMBINE ARRAYS INTO ONE
-        For ix = 0 To 163840
+        For ix = 0 To ImgWidth * ImgHeight
             rBGRQ(ix).RGBb = MtrxImg01(ix).RGBb
             rBGRQ(ix).RGBg = MtrxImg01(ix).RGBg
             rBGRQ(ix).RGBr = MtrxImg01(ix).RGBr
             rBGRQ(ix).RGBa = MtrxImg01(ix).RGBa
 
-            rBGRQ(ix + 163840).RGBb = MtrxImg00(ix).RGBb
-            rBGRQ(ix + 163840).RGBg = MtrxImg00(ix).RGBg
-            rBGRQ(ix + 163840).RGBr = MtrxImg00(ix).RGBr
-            rBGRQ(ix + 163840).RGBa = MtrxImg00(ix).RGBa
+            rBGRQ(ix + ImgWidth * ImgHeight).RGBb = MtrxImg00(ix).RGBb
+            rBGRQ(ix + ImgWidth * ImgHeight).RGBg = MtrxImg00(ix).RGBg
+            rBGRQ(ix + ImgWidth * ImgHeight).RGBr = MtrxImg00(ix).RGBr
+            rBGRQ(ix + ImgWidth * ImgHeight).RGBa = MtrxImg00(ix).RGBa
         Next ix
     End Sub
 
